@@ -1,5 +1,3 @@
-Imports System.Linq
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 'Each test starts Form1 as the program does, on a registry of its own (the test process's HOME)

@@ -1,6 +1,3 @@
-Imports System.Linq
-Imports System.Reflection
-
 Public Class SettingsTests
     Inherits Form1Test
 
