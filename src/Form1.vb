@@ -48,6 +48,7 @@ Public Class Form1
             End If
             lblDir.Text = SoundDir
             LastPlayed = theKey.GetValue("LastPlayed")
+            theKey.Close()
 
             PP = myPlayer.newPlaylist("bmpzip", "")
             For Each Extension As String In filetypes.Split("|"c)
@@ -134,7 +135,9 @@ Public Class Form1
         Try
             Dim theKey As RegistryKey = Registry.CurrentUser.CreateSubKey(RegKeyName)
             With theKey
-                .SetValue("SoundDir", SoundDir)
+                ' Before a folder is chosen SoundDir is Nothing, which SetValue refuses, so "" is
+                ' saved and the other settings are kept.
+                .SetValue("SoundDir", If(SoundDir, ""))
                 .SetValue("FileTypes", filetypes)
                 ' LastPlayed is saved so the next run continues from this file.
                 .SetValue("LastPlayed", LastPlayed)
