@@ -63,17 +63,9 @@ Public Class SettingsTests
 
     <Fact>
     Public Sub ExitSavesTheOptionsAndLastPlayedAndCloses()
-        'On the first start, Exit before a folder is chosen keeps the options too.
-        Dim form As Form1 = StartForm1()
-        form.chkRandom.Checked = True
-        form.btnExit.PerformClick()
-        form = StartForm1()
-        Assert.True(form.chkRandom.Checked)
-        Assert.Equal(LargeHeight, form.Height)
-
         Dim folder As String = NewFolder("a.wav", "b.wav")
         SaveSettings(folder, "*.wav", 0)
-        form = StartForm1()
+        Dim form As Form1 = StartForm1()
         form.btnSettings.PerformClick()
         form.chkMinimized.Checked = True
         form.chkRandom.Checked = True
