@@ -28,7 +28,7 @@ Public Class Form1
         'Increase form size to large if no sounds have been selected yet
         Try
             Dim theKey As RegistryKey, SearchString, SoundFile As String
-            Dim PP As WMPLib.IWMPPlaylist, NextFiles() As String, NF As Integer, NewLength As Integer
+            Dim thePlaylist As WMPLib.IWMPPlaylist, NextFiles() As String, OldLength As Integer, NewUpperBound As Integer
             Dim NextSong As WMPLib.IWMPMedia
             ' OpenSubKey returns Nothing when the key does not exist, so on the first run the next
             ' line throws and the Catch block opens the large settings view instead.
@@ -50,7 +50,7 @@ Public Class Form1
             LastPlayed = theKey.GetValue("LastPlayed")
             theKey.Close()
 
-            PP = myPlayer.newPlaylist("bmpzip", "")
+            thePlaylist = myPlayer.newPlaylist("bmpzip", "")
             For Each Extension As String In filetypes.Split("|"c)
                 SearchString = Extension 'search in the lbFiletype var
                 If AllFiles Is Nothing Then
@@ -60,14 +60,14 @@ Public Class Form1
                 Else
                     NextFiles = Directory.GetFiles(SoundDir, SearchString, _
                     SearchOption.TopDirectoryOnly)
-                    NF = AllFiles.Length
+                    OldLength = AllFiles.Length
                     ' ReDim takes the upper bound, not the length, hence the -1. For example, 3
                     ' existing plus 2 new gives 3 + 2 - 1 = 4, which is indices 0 to 4.
-                    NewLength = AllFiles.Length + NextFiles.Length - 1
-                    ReDim Preserve AllFiles(NewLength)
+                    NewUpperBound = AllFiles.Length + NextFiles.Length - 1
+                    ReDim Preserve AllFiles(NewUpperBound)
                     ' New names are copied starting at the old length, just after the last
                     ' existing entry.
-                    Array.Copy(NextFiles, 0, AllFiles, NF, NextFiles.Length)
+                    Array.Copy(NextFiles, 0, AllFiles, OldLength, NextFiles.Length)
                 End If
             Next
 
@@ -94,11 +94,11 @@ Public Class Form1
             SearchString = urlprefix & SoundFile
 
             NextSong = myPlayer.newMedia(SearchString)
-            PP.appendItem(NextSong)
+            thePlaylist.appendItem(NextSong)
             ' autoStart is set before the playlist is assigned, so playback begins as soon as the
             ' playlist is assigned.
             myPlayer.settings.autoStart = True
-            myPlayer.currentPlaylist = PP
+            myPlayer.currentPlaylist = thePlaylist
 
         Catch ex As Exception
             'Variables are not set so set initial vars
