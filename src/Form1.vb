@@ -231,8 +231,8 @@ Public Class Form1
     Private Sub chStartup_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chStartup.CheckedChanged
         'start the application when Windows starts
         'Why registry? because "SHELL:STARTUP" can not be shown in the Windows Explorer, nor can you copy and paste a shortcut to it.
-        Dim value As String = System.Windows.Forms.Application.ProductName.ToString 'string to add to the registry key
-        Dim execPath As String = System.Windows.Forms.Application.ExecutablePath.ToString 'the path to the executables. If you needed to add parameters to the application load, this is the semi-colon seperated list.
+        Dim value As String = System.Windows.Forms.Application.ProductName 'string to add to the registry key
+        Dim execPath As String = System.Windows.Forms.Application.ExecutablePath 'the path to the executables. If you needed to add parameters to the application load, this is the semi-colon seperated list.
 
         Dim childKey As Microsoft.Win32.RegistryKey
         ' This is the per-user Run key, with the product name as the value name. With False as its
